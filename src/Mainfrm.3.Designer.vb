@@ -1,0 +1,4 @@
+Partial Class Mainfrm
+    Inherits System.Windows.Forms.Form
+
+End Class
