@@ -16,6 +16,7 @@ Module Init
         Dim MolenID As Integer
     End Structure
     Public MorrisVeld(23) As MorrisVeldRecord
+    Public Aantal_Velden As Integer = MorrisVeld.Length
     ''' <summary>
     ''' MolenMembers holds point names that must match MorrisVeld MyPbName, so renaming a point
     ''' means changing both.

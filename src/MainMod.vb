@@ -403,12 +403,12 @@ Module MainMod
     ''' Returns the index in Init.Pawns of the stone with this control name, or -1 when none matches
     ''' or the search throws. The argument is passed ByRef but never written.
     ''' </summary>
-    Function GetPawnArrayID(ByRef myPicboxName As String) As Integer
+    Function GetPawnArrayID(ByRef Pawnname As String) As Integer
         Dim tmp As Integer
         Try
             tmp = -1
             For t = 0 To Init.Pawns.Length - 1
-                If Init.Pawns(t).MyPbName = myPicboxName Then
+                If Init.Pawns(t).MyPbName = Pawnname Then
                     tmp = t
                     Exit For
                 End If

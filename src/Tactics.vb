@@ -1561,7 +1561,7 @@ gEndPlacement:
             ' stone outside a mill in board order.
             gMoveTrouble = CInt(Math.Floor(gCount * Rnd())) + 1
             gLast = 0
-            For Each morrisveld In Init.MorrisVeld
+            For Each morrisveld As Init.MorrisVeldRecord In Init.MorrisVeld
                 If morrisveld.Player = "Wit" And Not morrisveld.IsInMolen Then
                     gLast += 1
                     If gLast = gMoveTrouble Then
@@ -1627,7 +1627,7 @@ gEndOfSelect:
             Dim gLast As Integer
             gMoveTrouble = CInt(Math.Floor(gCount * Rnd())) + 1
             gLast = 0
-            For Each morrisveld In Init.MorrisVeld
+            For Each morrisveld As Init.MorrisVeldRecord In Init.MorrisVeld
                 If morrisveld.Player = "Wit" And Not morrisveld.IsInMolen Then
                     gLast += 1
                     If gLast = gMoveTrouble Then
