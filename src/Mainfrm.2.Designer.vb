@@ -633,6 +633,7 @@ Partial Class Mainfrm
         'focuskader
         '
         Me.focuskader.ErrorImage = Nothing
+        Me.focuskader.Enabled = False
         Me.focuskader.Image = CType(resources.GetObject("focuskader.Image"), System.Drawing.Image)
         Me.focuskader.Location = New System.Drawing.Point(84, 114)
         Me.focuskader.Name = "focuskader"
