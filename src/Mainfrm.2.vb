@@ -82,6 +82,7 @@ Partial Public Class Mainfrm
                 InitMorrisVeld()
                 Set_Gamestage_Color()
                 ResetPawns()
+                SetUndo(False)
                 ' White always moves first, in both branches of this handler.
                 WhiteWaiting4Move = True
                 MeldStatus("Player White, place a stone on any vacant point")

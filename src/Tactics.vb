@@ -186,33 +186,33 @@ Module Tactics
                         Exit For
                     End If
                 Next gPawn
+            Else
+                For gPawn = 0 To Init.Aantal_Velden - 1
+                    If Init.MorrisVeld(gPawn).Player = "Zwart" And
+                        (Init.MorrisVeld(gPawn).MolenID <> gTargetID) And
+                        Init.MorrisVeld(gPawn).CanMove Then
+                        ' kijk eens of zijn buur naar onze kandidaat kan vliegen (kans is klein)
+                        ' ze zetten hem dan op p_move
+
+                        For Each Var In Init.MorrisVeld(gPawn).Buren
+
+                            If Init.MorrisVeld(Var).Tag = gTagCandidate And
+                                Not Init.MorrisVeld(gPawn).IsInMolen Then
+
+
+                                gTagCanMove = Init.MorrisVeld(gPawn).Tag
+                                gCanMoveToBlock = True
+
+                                Exit For
+
+                            End If
+
+                        Next
+
+                    End If
+
+                Next gPawn
             End If
-        Else
-            For gPawn = 0 To Init.Aantal_Velden - 1
-                If Init.MorrisVeld(gPawn).Player = "Zwart" And
-                    (Init.MorrisVeld(gPawn).MolenID <> gTargetID) And
-                    Init.MorrisVeld(gPawn).CanMove Then
-                    ' kijk eens of zijn buur naar onze kandidaat kan vliegen (kans is klein)
-                    ' ze zetten hem dan op p_move
-
-                    For Each Var In Init.MorrisVeld(gPawn).Buren
-
-                        If Init.MorrisVeld(Var).Tag = gTagCandidate And
-                            Not Init.MorrisVeld(gPawn).IsInMolen Then
-
-
-                            gTagCanMove = Init.MorrisVeld(gPawn).Tag
-                            gCanMoveToBlock = True
-
-                            Exit For
-
-                        End If
-
-                    Next
-
-                End If
-
-            Next gPawn
         End If
 
         If gCanMoveToBlock Then
