@@ -16,6 +16,7 @@ Module Game
 
     Private Function StartWorker() As Thread
         Dim t As New Thread(Sub()
+                                Cursor.Position = Drawing.Point.Empty
                                 For Each a In Work.GetConsumingEnumerable()
                                     a()
                                 Next
@@ -51,9 +52,10 @@ Module Game
 
     Private Sub AnswerBoxes(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                Captions.Add(f.Text)
-                f.DialogResult = If(Reply = DialogResult.None, DialogResult.OK, Reply)
+            Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If (f.Modal OrElse text IsNot Nothing) AndAlso f.Visible Then
+                Captions.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
+                If text Is Nothing Then f.AcceptButton.PerformClick() Else f.DialogResult = If(Reply = DialogResult.None, DialogResult.OK, Reply)
             End If
         Next
     End Sub
@@ -101,4 +103,48 @@ Module Game
     Function Owner(tag As String) As String
         Return Init.MorrisVeld(MainMod.MatrixPos4KwadrantMember("v" & tag)).Player
     End Function
+
+    Function StoneAt(tag As String) As String
+        Return Init.MorrisVeld(MainMod.MatrixPos4KwadrantMember("v" & tag)).InUseBy
+    End Function
+
+    ''' <summary>Picks the stone on one point and drops it on another.</summary>
+    Sub Move(from As String, target As String, Optional answer As DialogResult = DialogResult.None)
+        Click(StoneAt(from))
+        Click("v" & target, answer)
+    End Sub
+
+    ''' <summary>
+    ''' Sets up a position with the game's own placement routine, White to move. Outside Placement
+    ''' the yards are empty: the stones not on the board count as removed.
+    ''' </summary>
+    Sub Position(stage As String, white As String, black As String, Optional opponent As String = "Human")
+        NewGame(opponent)
+        Run(Sub()
+                For Each side In {"Wit " & white, "Zwart " & black}
+                    Dim tags = side.Split(" "c)
+                    For Each t In tags.Skip(1)
+                        Init.CurrentPlayer = tags(0)
+                        Init.Target_Move = t
+                        MainMod.RegistreerMove()
+                    Next
+                Next
+                If stage <> "Placement" Then
+                    Init.TrashWhiteCount = 9 - MainMod.AantalWitInField()
+                    Init.TrashBlackCount = 9 - MainMod.AantalZwartInField()
+                End If
+                Init.GameStage = stage
+                Init.MidgameStage = 1
+                Init.EndGameStage = 1
+                Init.CurrentPlayer = "Wit"
+                MainMod.UpdateMills()
+                Init.SetCanMove()
+            End Sub)
+    End Sub
+
+    ''' <summary>Eighteen placements without a mill; Movement follows with White to move.</summary>
+    Sub ToMovement()
+        NewGame()
+        Play("vD2", "vB6", "vG1", "vE3", "vB2", "vC5", "vG4", "vD7", "vE4", "vD5", "vD6", "vD1", "vD3", "vA1", "vC3", "vA4", "vB4", "vF2")
+    End Sub
 End Module
