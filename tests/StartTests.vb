@@ -1,7 +1,10 @@
 Public Class StartTests
     <Fact>
     Sub OpensWithFreshBoardAndWhiteToPlace()
-        Game.Run(Sub() Game.Frm.Show())
+        Game.Run(Sub()
+                     Global._9_Mens_Morris.My.MyProject.Forms.Mainfrm = Nothing
+                     Game.Frm.Show()
+                 End Sub)
         Game.Run(Sub()
                      Dim f = Game.Frm
                      Assert.Equal("Nine Men's Morris", f.Text)
