@@ -1146,6 +1146,7 @@ Module MainMod
                 mainfrm.txt_white_moves_count.Text = CStr(AantalWitThatCanMove())
                 mainfrm.txt_black_moves_count.Text = CStr(AantalZwartThatCanMove())
                 Init.SendAllToBack()
+                SetUndo(False)
                 If Init.CurrentPlayer = "Wit" Then
                     mainfrm.pctCurrKleur.Image() = graphics.pctwit.Image
                     MeldStatus("Undo ready, Player White select and make your move")
@@ -1218,6 +1219,7 @@ Module MainMod
                         Init.SetCanMove()
                         UpdateMills()
                         Init.SendAllToBack()
+                        SetUndo(False)
                         If Init.CurrentPlayer = "Wit" Then
                             mainfrm.pctCurrKleur.Image() = graphics.pctwit.Image
                             MeldStatus("Undo ready, Player White select and make your move")

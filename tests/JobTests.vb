@@ -132,7 +132,7 @@ Public Class JobTests
         Run(Sub() Assert.Same(G.Forms.graphics.pb_undo.Image, Frm.pb_undo.Image))
         Run(Sub() Raise(Frm.pb_undo, "Click", EventArgs.Empty), DialogResult.OK)
         Assert.Equal({"None", "Wit"}, {Owner("A1"), Init.CurrentPlayer})
-        Run(Sub() Assert.Equal("9", Frm.txt_white_inyard_count.Text))
+        Run(Sub() Assert.Equal({"9", "True"}, {Frm.txt_white_inyard_count.Text, CStr(Frm.pb_undo.Image Is G.Forms.graphics.pb_undo_grey.Image)}))
         NewGame("Computer")
         Click("vA1")
         Run(Sub()

@@ -74,4 +74,14 @@ Public Class RuleTests
         Run(Sub() Raise(Frm.pb_undo, "Click", EventArgs.Empty), DialogResult.OK)
         Assert.Equal({"None", "Wit"}, {Owner("A1"), Init.CurrentPlayer})
     End Sub
+
+    <Fact>
+    Sub UndoTakesBackAMove()
+        ToMovement()
+        Move("C3", "C4")
+        Run(Sub() Raise(Frm.pb_undo, "Click", EventArgs.Empty), DialogResult.OK)
+        Assert.Equal({"Wit", "None", "Wit"}, {Owner("C3"), Owner("C4"), Init.CurrentPlayer})
+        Move("C3", "C4")
+        Assert.Equal({"Wit", "Zwart"}, {Owner("C4"), Init.CurrentPlayer})
+    End Sub
 End Class
