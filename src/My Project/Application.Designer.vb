@@ -3,8 +3,6 @@
 ' My.Application; this part names Mainfrm as the form it opens.
 '------------------------------------------------------------------------------
 
-Option Strict On
-Option Explicit On
 
 Namespace My
 

@@ -2,8 +2,6 @@
 ' My.Settings: the user-scoped settings named in Settings.settings.
 '------------------------------------------------------------------------------
 
-Option Strict On
-Option Explicit On
 
 Namespace My
 
