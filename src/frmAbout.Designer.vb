@@ -39,7 +39,6 @@ Partial Class frmAbout
         '
         'btn_ok
         '
-        Me.btn_ok.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btn_ok.Location = New System.Drawing.Point(190, 90)
         Me.btn_ok.Name = "btn_ok"
         Me.btn_ok.Size = New System.Drawing.Size(75, 25)

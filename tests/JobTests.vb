@@ -111,7 +111,6 @@ Public Class JobTests
 
     <Fact>
     Sub OpponentChoiceIsSavedAndRestored()
-        Dim saved = G.Forms.Mainfrm Is Nothing
         For Each choice In {"Human", "Computer"}
             NewGame(choice)
             Run(Sub()
