@@ -195,9 +195,10 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vA1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vA1.MouseLeave
-        ' Leaving a point always hides the frame, whether or not a move onto that point was
-        ' allowed.
-        focuskader.Visible = False
+        ' Leaving a point hides the frame, whether or not a move onto that point was allowed. A
+        ' MouseLeave while the pointer is still on the point (Mono sends one when the frame is
+        ' shown over it) leaves the frame as it is.
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vA1_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vA1.MouseHover
@@ -224,7 +225,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vD1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD1.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vD1_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD1.MouseHover
@@ -244,7 +245,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vG1_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vG1.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vG1_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vG1.MouseHover
@@ -264,7 +265,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vB2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vB2.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vB2_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vB2.MouseHover
@@ -284,7 +285,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vD2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD2.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vD2_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD2.MouseHover
@@ -304,7 +305,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vF2_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vF2.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vF2_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vF2.MouseHover
@@ -324,7 +325,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vC3_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vC3.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vC3_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vC3.MouseHover
@@ -344,7 +345,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vD3_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD3.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vD3_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD3.MouseHover
@@ -364,7 +365,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vE3_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vE3.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vE3_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vE3.MouseHover
@@ -384,7 +385,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vA4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vA4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vA4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vA4.MouseHover
@@ -404,7 +405,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vB4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vB4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vB4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vB4.MouseHover
@@ -424,7 +425,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vC4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vC4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vC4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vC4.MouseHover
@@ -444,7 +445,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vE4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vE4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vE4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vE4.MouseHover
@@ -464,7 +465,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vF4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vF4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vF4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vF4.MouseHover
@@ -484,7 +485,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vG4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vG4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vG4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vG4.MouseHover
@@ -504,7 +505,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vC5_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vC5.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vC5_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vC5.MouseHover
@@ -524,7 +525,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vD5_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD5.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vD5_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD5.MouseHover
@@ -544,7 +545,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vE5_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vE5.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vE5_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vE5.MouseHover
@@ -564,7 +565,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vB6_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vB6.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vB6_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vB6.MouseHover
@@ -584,7 +585,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vD6_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD6.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vD6_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD6.MouseHover
@@ -604,7 +605,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vF6_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vF6.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vF6_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vF6.MouseHover
@@ -624,7 +625,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vA7_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vA7.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vA7_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vA7.MouseHover
@@ -644,7 +645,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vD7_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD7.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vD7_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vD7.MouseHover
@@ -664,7 +665,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub vG7_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vG7.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub vG7_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vG7.MouseHover
@@ -683,7 +684,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit1_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit1.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit1_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit1.MouseDown
@@ -710,7 +711,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit2_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit2.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit2_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit2.MouseDown
@@ -730,7 +731,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit3_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit3.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit3_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit3.MouseDown
@@ -750,7 +751,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit4_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit4_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit4.MouseDown
@@ -770,7 +771,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit5_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit5.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit5_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit5.MouseDown
@@ -790,7 +791,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit6_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit6.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit6_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit6.MouseDown
@@ -810,7 +811,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit7_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit7.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit7_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit7.MouseDown
@@ -830,7 +831,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit8_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit8.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit8_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit8.MouseDown
@@ -850,7 +851,7 @@ Partial Public Class Mainfrm
     End Sub
 
     Private Sub Wit9_MouseLeave(sender As System.Object, e As System.EventArgs) Handles Wit9.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Wit9_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Wit9.MouseDown

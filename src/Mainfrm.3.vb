@@ -15,11 +15,11 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     ''' <summary>
-    ''' Hides the frame unconditionally. Entering a neighbouring stone is the only way it comes
-    ''' back.
+    ''' Hides the frame once the pointer is off the stone. Entering a neighbouring stone is the
+    ''' only way it comes back.
     ''' </summary>
     Private Sub Zwart1_MouseLeave(sender As Object, e As EventArgs) Handles Zwart1.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     ''' <summary>
     ''' All nine stones route their presses through doStoneMouseDown, so a move starts the same way
@@ -47,7 +47,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart2_MouseLeave(sender As Object, e As EventArgs) Handles Zwart2.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
 
     Private Sub Zwart2_MouseDown(sender As Object, e As MouseEventArgs) Handles Zwart2.MouseDown
@@ -68,7 +68,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart3_MouseLeave(sender As Object, e As EventArgs) Handles Zwart3.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     Private Sub Zwart3_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Zwart3.MouseDown
         doStoneMouseDown(sender, e)
@@ -86,7 +86,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart4_MouseLeave(sender As Object, e As EventArgs) Handles Zwart4.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     Private Sub Zwart4_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Zwart4.MouseDown
         doStoneMouseDown(sender, e)
@@ -105,7 +105,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart5_MouseLeave(sender As Object, e As EventArgs) Handles Zwart5.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     Private Sub Zwart5_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Zwart5.MouseDown
         doStoneMouseDown(sender, e)
@@ -123,7 +123,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart6_MouseLeave(sender As Object, e As EventArgs) Handles Zwart6.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     Private Sub Zwart6_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Zwart6.MouseDown
         doStoneMouseDown(sender, e)
@@ -141,7 +141,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart7_MouseLeave(sender As Object, e As EventArgs) Handles Zwart7.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     Private Sub Zwart7_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Zwart7.MouseDown
         doStoneMouseDown(sender, e)
@@ -159,7 +159,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart8_MouseLeave(sender As Object, e As EventArgs) Handles Zwart8.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     Private Sub Zwart8_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Zwart8.MouseDown
         doStoneMouseDown(sender, e)
@@ -177,7 +177,7 @@ Partial Public Class Mainfrm
         Call SetSelectPawnToegestaanJN(s)
     End Sub
     Private Sub Zwart9_MouseLeave(sender As Object, e As EventArgs) Handles Zwart9.MouseLeave
-        focuskader.Visible = False
+        If Not sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then focuskader.Visible = False
     End Sub
     Private Sub Zwart9_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Zwart9.MouseDown
         doStoneMouseDown(sender, e)

@@ -16,7 +16,7 @@ Module Game
 
     Private Function StartWorker() As Thread
         Dim t As New Thread(Sub()
-                                ' The pointer stays off the window: resting on a point it would keep the focus frame flickering.
+                                ' The pointer stays off the window, so that no real mouse event reaches a point during a test.
                                 Cursor.Position = Drawing.Point.Empty
                                 For Each a In Work.GetConsumingEnumerable()
                                     a()

@@ -67,6 +67,24 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Sub FocusFrameStaysUntilThePointerLeavesThePoint()
+        NewGame()
+        Run(Sub()
+                Dim p = Find("vA1")
+                Raise(p, "MouseEnter", EventArgs.Empty)
+                Try
+                    Cursor.Position = p.PointToScreen(New Drawing.Point(5, 5))
+                    Raise(p, "MouseLeave", EventArgs.Empty)
+                    Assert.True(Frm.focuskader.Visible)
+                Finally
+                    Cursor.Position = Drawing.Point.Empty
+                End Try
+                Raise(p, "MouseLeave", EventArgs.Empty)
+                Assert.False(Frm.focuskader.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub NewGameLeavesNothingToUndo()
         NewGame()
         Click("vA1")
