@@ -222,7 +222,7 @@ Module Tactics
             Init.MidgameStage = 2
 
             Dim TargetPb As PictureBox = TryCast(Mainfrm.Controls(Init.MorrisVeld(gResult).MyPbName), PictureBox)
-            Init.BlackMovePhrase = "Player Black has blocked your potential Mill in " & Init.Target_Move & "."
+            Init.BlackMovePhrase = "Player Black has blocked your potential Mill in " & gTagCandidate & "."
             If Init.DebugRun Then WriteLog("[doEndGame 2] selected tomove= " & GetIDSelected4Move())
 
 
@@ -668,7 +668,7 @@ exitroutine:
                 If Init.DebugRun Then WriteLog("[doMovement] WeBlockenEenMolen sets selection for " & GevondenMolenMember)
                 Init.MidgameStage = 2
                 Dim TargetPb As PictureBox = TryCast(Mainfrm.Controls(Init.MorrisVeld(gResult).MyPbName), PictureBox)
-                Init.BlackMovePhrase = "Player Black has blocked your potential Mill in " & Init.Target_Move & "."
+                Init.BlackMovePhrase = "Player Black has blocked your potential Mill in " & gTagCandidate & "."
 
 
                 doZet(TargetPb)
@@ -1185,7 +1185,7 @@ gTheEnd:
                         ' Each pass draws one favourite; the Do loop ends only through Exit Do on
                         ' a free favourite or through a GoTo from the fallback.
                         itorpedo = Math.Floor(gBak.Count * Rnd())
-                        gFindMove = MatrixPos4KwadrantMember(MyFavourites(itorpedo))
+                        gFindMove = MatrixPos4KwadrantMember(gBak(itorpedo))
                         ' -1 means MatrixPos4KwadrantMember did not find the name.
                         If gFindMove = -1 Then
                             MsgBox("Dit kan eigenlijk niet")
@@ -1480,16 +1480,16 @@ gEndPlacement:
                                 InStr(gIDMolenStr, Init.MorrisVeld(Var).MyPbName) = 0 Then
                                 gAantal_lege_plaats += 1
                                 gGevondenlegePlaats = gID
+                                Exit For
                             End If
                         Next
                 End Select
 
             Next lid
 
-            ' gAantal_lege_plaats counts, for every empty member, each white neighbour from
-            ' outside this mill, so the mill qualifies only when that total is exactly one.
-            ' Example: white, white, empty with one outside white stone next to the empty point
-            ' gives 2 and 1.
+            ' gAantal_lege_plaats counts the empty members that a white stone from outside this
+            ' mill borders. Example: white, white, empty with one or more outside white stones
+            ' next to the empty point gives 2 and 1.
             If gAantal_player = 2 And gAantal_lege_plaats = 1 Then
                 ' de sleutel naar de mogelijkheid
                 Result = gGevondenlegePlaats
