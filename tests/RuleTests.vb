@@ -64,6 +64,9 @@ Public Class RuleTests
         Position("Endgame", "A1 A4 G1", "D7 E4 F6 B2 C5", "Computer")
         Move("G1", "D1")
         Assert.Equal({"Zwart", "Wit"}, {Owner("A7"), Init.CurrentPlayer})
+        Position("Endgame", "D1 D3 B2 F4", "A4 E5 G7", "Computer")
+        Move("F4", "F2")
+        Assert.Equal({"Zwart", "Wit"}, {Owner("D2"), Init.CurrentPlayer})
     End Sub
 
     <Fact>
