@@ -826,6 +826,7 @@ Module MainMod
                                     MeldStatus("Player " & PlayerEnglish() & ", you closed a new mill, remove any opponents stone that is not part of a mill")
                                 Else
                                     Dim tmpsleep As Integer = CInt(Init.SleepTime)
+                                    Init.SleepTime = 2000
                                     brief_msg("Player " & PlayerEnglish() & ", you closed a new mill but there are no viable targets, swapping players now.")
                                     Init.SleepTime = tmpsleep
                                     Select Case Init.CurrentPlayer
@@ -1138,6 +1139,7 @@ Module MainMod
                 End If
                 Init.MorrisVeld(imatrixpos).Player = "None"
                 Init.MorrisVeld(imatrixpos).InUseBy = "None"
+                Init.SetCanMove()
                 UpdateMills()
                 mainfrm.txt_black_infield_count.Text = AantalZwartInField().ToString
                 mainfrm.txt_white_infield_count.Text = AantalWitInField().ToString
