@@ -102,6 +102,7 @@ Public Class RuleTests
         Move("C3", "C4")
         Run(Sub() Raise(Frm.pb_undo, "Click", EventArgs.Empty), DialogResult.OK)
         Assert.Equal({"Wit", "None", "Wit"}, {Owner("C3"), Owner("C4"), Init.CurrentPlayer})
+        Run(Sub() Raise(Frm.pb_undo, "Click", EventArgs.Empty), DialogResult.OK)
         Move("C3", "C4")
         Assert.Equal({"Wit", "Zwart"}, {Owner("C4"), Init.CurrentPlayer})
     End Sub
