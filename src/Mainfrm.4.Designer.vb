@@ -1,4 +1,0 @@
-Partial Class Mainfrm
-    Inherits System.Windows.Forms.Form
-
-End Class
