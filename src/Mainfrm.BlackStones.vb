@@ -193,19 +193,19 @@ Partial Public Class Mainfrm
     ''' Skips the rest of placement. The stage becomes "Endgame" at step 1 before SwapPlayers runs,
     ''' so both values are already set when the turn passes to the other player.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btn_endgame.Click
         GameStage = "Endgame"
         EndGameStage = 1
         SwapPlayers()
     End Sub
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ViewHelpToolStripMenuItem.Click
         ' Element 0 of the command-line arguments is the program path. The help file is therefore
         ' found beside the executable rather than in the working directory. For an executable in
         ' folder X, this gives X\Nine Men's Morris.chm.
-        Dim errorDialogPath As String = Path.GetDirectoryName _
+        Dim helpFilePath As String = Path.GetDirectoryName _
             (Environment.GetCommandLineArgs()(0)) + "\Nine Men's Morris.chm"
 
         ' Opens the help file with this form as its parent window.
-        Help.ShowHelp(Me, errorDialogPath)
+        Help.ShowHelp(Me, helpFilePath)
     End Sub
 End Class

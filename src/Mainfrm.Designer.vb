@@ -123,8 +123,8 @@ Partial Class Mainfrm
     Friend WithEvents pb_trashcan_black As System.Windows.Forms.PictureBox
     Friend WithEvents pb_trashcan_white As System.Windows.Forms.PictureBox
     Friend WithEvents pb_undo As System.Windows.Forms.PictureBox
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn_endgame As System.Windows.Forms.Button
+    Friend WithEvents ViewHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents pb_crown As System.Windows.Forms.PictureBox
 

@@ -38,7 +38,7 @@ Partial Class Mainfrm
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ViewHelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.AboutNineMensMorrisToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.grp_dashboard = New System.Windows.Forms.GroupBox()
@@ -112,7 +112,7 @@ Partial Class Mainfrm
         Me.rb_man_to_man = New System.Windows.Forms.RadioButton()
         Me.pb_park_vink = New System.Windows.Forms.PictureBox()
         Me.pb_groene_vink = New System.Windows.Forms.PictureBox()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btn_endgame = New System.Windows.Forms.Button()
         CType(Me.vA1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.vD1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.vG1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -464,16 +464,16 @@ Partial Class Mainfrm
         '
         'HelpToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.ToolStripSeparator1, Me.AboutNineMensMorrisToolStripMenuItem})
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewHelpToolStripMenuItem, Me.ToolStripSeparator1, Me.AboutNineMensMorrisToolStripMenuItem})
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.HelpToolStripMenuItem.Text = "Help"
         '
-        'ToolStripMenuItem2
+        'ViewHelpToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(207, 22)
-        Me.ToolStripMenuItem2.Text = "View Help"
+        Me.ViewHelpToolStripMenuItem.Name = "ViewHelpToolStripMenuItem"
+        Me.ViewHelpToolStripMenuItem.Size = New System.Drawing.Size(207, 22)
+        Me.ViewHelpToolStripMenuItem.Text = "View Help"
         '
         'ToolStripSeparator1
         '
@@ -1286,15 +1286,15 @@ Partial Class Mainfrm
         Me.pb_groene_vink.TabStop = False
         Me.pb_groene_vink.Visible = False
         '
-        'Button2
+        'btn_endgame
         '
-        Me.Button2.Location = New System.Drawing.Point(605, 30)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(68, 27)
-        Me.Button2.TabIndex = 94
-        Me.Button2.Text = "Endgame"
-        Me.Button2.UseVisualStyleBackColor = True
-        Me.Button2.Visible = False
+        Me.btn_endgame.Location = New System.Drawing.Point(605, 30)
+        Me.btn_endgame.Name = "btn_endgame"
+        Me.btn_endgame.Size = New System.Drawing.Size(68, 27)
+        Me.btn_endgame.TabIndex = 94
+        Me.btn_endgame.Text = "Endgame"
+        Me.btn_endgame.UseVisualStyleBackColor = True
+        Me.btn_endgame.Visible = False
         '
         'Mainfrm
         '
@@ -1303,7 +1303,7 @@ Partial Class Mainfrm
         Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.ClientSize = New System.Drawing.Size(872, 629)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btn_endgame)
         Me.Controls.Add(Me.grp_opponent)
         Me.Controls.Add(Me.lbl1)
         Me.Controls.Add(Me.lblA)

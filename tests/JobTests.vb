@@ -183,7 +183,7 @@ Public Class JobTests
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
         Run(Sub()
                 If Not Frm.Visible Then Frm.Show()
-                Frm.ToolStripMenuItem2.PerformClick()
+                Frm.ViewHelpToolStripMenuItem.PerformClick()
             End Sub)
         For i = 1 To 50
             If File.Exists(record) Then Exit For
