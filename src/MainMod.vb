@@ -41,8 +41,8 @@ Module MainMod
     ''' TotaalAantalMolens and MillHash before this call and compare afterwards.
     ''' </summary>
     Public Sub UpdateMills()
-        Dim BlackMoods As Integer = 0
-        Dim WhiteMoods As Integer = 0
+        Dim BlackMills As Integer = 0
+        Dim WhiteMills As Integer = 0
         Dim WhitePawns As Integer = 0
         Dim BlackPawns As Integer = 0
         Dim myArrayM As Integer
@@ -76,7 +76,7 @@ Module MainMod
                     Init.MorrisVeld(myArrayM).IsInMolen = True
                     Init.MorrisVeld(myArrayM).MolenID = x
                 Next
-                WhiteMoods += 1
+                WhiteMills += 1
                 Init.MillHash += x
             ElseIf blackpawns = 3 Then
                 Init.Molen(x).Player = "Zwart"
@@ -85,15 +85,15 @@ Module MainMod
                     Init.MorrisVeld(myArrayM).IsInMolen = True
                     Init.MorrisVeld(myArrayM).MolenID = x
                 Next
-                BlackMoods += 1
+                BlackMills += 1
                 Init.MillHash += x
             End If
             ' Counts are per line, so they are zeroed before the next line is examined.
             WhitePawns = 0
             BlackPawns = 0
         Next
-        mainfrm.txt_mills_white_count.Text = WhiteMoods.ToString
-        mainfrm.txt_mills_black_count.Text = BlackMoods.ToString
+        mainfrm.txt_mills_white_count.Text = WhiteMills.ToString
+        mainfrm.txt_mills_black_count.Text = BlackMills.ToString
     End Sub
 
     ''' <summary>

@@ -1053,7 +1053,7 @@ exitroutine:
 
                 Dim gFindMove As Int32 = -1
                 i = 0
-                Dim itorpedo As Int32
+                Dim iFavourite As Int32
 
                 ' Target_Move still holds the previous placement here, so this answers it with the
                 ' opposite corner when the listed fields are all empty.
@@ -1184,8 +1184,8 @@ gTheEnd:
 
                         ' Each pass draws one favourite; the Do loop ends only through Exit Do on
                         ' a free favourite or through a GoTo from the fallback.
-                        itorpedo = Math.Floor(gBak.Count * Rnd())
-                        gFindMove = MatrixPos4KwadrantMember(gBak(itorpedo))
+                        iFavourite = Math.Floor(gBak.Count * Rnd())
+                        gFindMove = MatrixPos4KwadrantMember(gBak(iFavourite))
                         ' -1 means MatrixPos4KwadrantMember did not find the name.
                         If gFindMove = -1 Then
                             MsgBox("Dit kan eigenlijk niet")
@@ -1199,7 +1199,7 @@ gTheEnd:
                 Init.Target_Move = Init.MorrisVeld(gFindMove).Tag
                 ' The pool shrinks by one per random placement until it is refilled at the start
                 ' of the next game.
-                gBak.RemoveAt(itorpedo)
+                gBak.RemoveAt(iFavourite)
                 Init.BlackMovePhrase = "Black has placed a Stone in " & Init.Target_Move & ". "
                 RegistreerMove()
 
