@@ -616,7 +616,7 @@ Module MainMod
                                 Init.Target_Move = Init.MorrisVeld(IMatrixPos).Tag
                                 Init.MorrisVeld(IMatrixPos).Selected4MoveMove = True
                                 If Init.DebugRun = True Then
-                                    WriteLog("[doStoneMouseDown] Midgamestage 1 sets selection for " & CStr(IMatrixPos))
+                                    WriteLog("[doStoneMouseDown] Midgamestage 1 sets selection for " & IMatrixPos)
                                 End If
                                 mainfrm.pb_groene_vink.Parent = MyPawn
                                 mainfrm.pb_groene_vink.Location = New System.Drawing.Point(12, 12)
@@ -667,7 +667,7 @@ Module MainMod
                                 Init.Target_Move = Init.MorrisVeld(IMatrixPos).Tag
                                 Init.MorrisVeld(IMatrixPos).Selected4MoveMove = True
                                 If Init.DebugRun = True Then
-                                    WriteLog("[doStoneMouseDown] Endgamestage 1 sets selection for " & CStr(IMatrixPos))
+                                    WriteLog("[doStoneMouseDown] Endgamestage 1 sets selection for " & IMatrixPos)
                                 End If
                                 mainfrm.pb_groene_vink.Parent = MyPawn
                                 mainfrm.pb_groene_vink.Location = New System.Drawing.Point(12, 12)
@@ -973,7 +973,7 @@ Module MainMod
                     Case 2                     'Moving from selected field
                         If e.Button = MouseButtons.Left And Init.ZetMetMuisToegestaan = True Then
                             If Init.DebugRun = True Then
-                                WriteLog("[doMorrisVeldMouseDown] Endgamestage 2 selected tomove= " & CStr(GetIDSelected4Move()))
+                                WriteLog("[doMorrisVeldMouseDown] Endgamestage 2 selected tomove= " & GetIDSelected4Move())
                             End If
                             doZet(myVeld)
                             SetUndo(True)
@@ -1076,7 +1076,7 @@ Module MainMod
             End If
             If Init.MorrisVeld(CInt(imatrixpos)).IsInMolen = True Then
                 sMsg = sMsg + "Part of a Mill: Yes" & ControlChars.Lf & ControlChars.Lf
-                sMsg = sMsg + "Molen Id =" & CStr(Init.MorrisVeld(CInt(imatrixpos)).MolenID)
+                sMsg = sMsg + "Molen Id =" & Init.MorrisVeld(CInt(imatrixpos)).MolenID
             Else
                 sMsg = sMsg + "Part of a Mill: No" & ControlChars.Lf
             End If
@@ -1260,7 +1260,7 @@ Module MainMod
     Public Sub doZet(ByVal Ik As PictureBox)
         Dim iMyFieldId As Integer
         Dim iImatrixpos As Integer
-        Dim imypawnId As String
+        Dim imypawnId As Integer
         Init.ResetMorrisImages()
         ' Field controls are named "v" plus their tag, so the tag is stored and the name rebuilt
         ' below.
@@ -1273,8 +1273,6 @@ Module MainMod
             ' travelling with the stone.
             mainfrm.pb_groene_vink.Parent = mainfrm.pb_park_vink
             mainfrm.pb_groene_vink.Visible = False
-            Dim MyVakje As New Init.MorrisVeldRecord
-            MyVakje = Init.MorrisVeld(iMyFieldId)
             imypawnId = GetPawnArrayID(Init.MorrisVeld(iMyFieldId).InUseBy)
             ' When the marked field names no known stone, the move is abandoned with a message and
             ' no board data changes.

@@ -1272,14 +1272,10 @@ gEndPlacement:
         Init.SetCanMove()
 
         Init.TrashWhiteCount = Init.TrashWhiteCount + 1
-        Dim gGreyInField As String = AantalZwartInField().ToString
-        Dim gWhiteInField As String = AantalWitInField().ToString
-        Dim gGreyInYard As String = AantalZwartInYard().ToString
-        Dim gWhiteInYard As String = AantalWitInYard().ToString
-        Mainfrm.txt_black_infield_count.Text = gGreyInField
-        Mainfrm.txt_white_infield_count.Text = gWhiteInField
-        Mainfrm.txt_black_inyard_count.Text = gGreyInYard
-        Mainfrm.txt_white_inyard_count.Text = gWhiteInYard
+        Mainfrm.txt_black_infield_count.Text = AantalZwartInField().ToString
+        Mainfrm.txt_white_infield_count.Text = AantalWitInField().ToString
+        Mainfrm.txt_black_inyard_count.Text = AantalZwartInYard().ToString
+        Mainfrm.txt_white_inyard_count.Text = AantalWitInYard().ToString
         Mainfrm.txt_trashcan_white.Text = Init.TrashWhiteCount.ToString
         Mainfrm.txt_trashcan_black.Text = Init.TrashBlackCount.ToString
 
