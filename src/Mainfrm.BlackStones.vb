@@ -193,12 +193,12 @@ Partial Public Class Mainfrm
     ''' Skips the rest of placement. The stage becomes "Endgame" at step 1 before SwapPlayers runs,
     ''' so both values are already set when the turn passes to the other player.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btn_endgame.Click
+    Private Sub btn_endgame_Click(sender As Object, e As EventArgs) Handles btn_endgame.Click
         GameStage = "Endgame"
         EndGameStage = 1
         SwapPlayers()
     End Sub
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ViewHelpToolStripMenuItem.Click
+    Private Sub ViewHelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ViewHelpToolStripMenuItem.Click
         ' Element 0 of the command-line arguments is the program path. The help file is therefore
         ' found beside the executable rather than in the working directory. For an executable in
         ' folder X, this gives X\Nine Men's Morris.chm.
