@@ -1145,8 +1145,6 @@ Module MainMod
                 mainfrm.txt_white_infield_count.Text = AantalWitInField().ToString
                 mainfrm.txt_black_inyard_count.Text = AantalZwartInYard().ToString
                 mainfrm.txt_white_inyard_count.Text = AantalWitInYard().ToString
-                mainfrm.txt_white_moves_count.Text = CStr(AantalWitThatCanMove())
-                mainfrm.txt_black_moves_count.Text = CStr(AantalZwartThatCanMove())
                 Init.SendAllToBack()
                 SetUndo(False)
                 If Init.CurrentPlayer = "Wit" Then
